@@ -14,7 +14,7 @@ Public Class dlgLicenceKey
     ' 拡張IDが生成されていなければ
     If My.Settings.ExpandedID = "" Then
       ' トライアルだと思って振り分ける。
-      IntervalDay = CLng(TrialTime - DateDiff(DateInterval.Day, ConvertIDtoDate(My.Settings.UserID.Substring(3)), Now, FirstDayOfWeek.Sunday))
+      IntervalDay = CLng(TrialTime - DateDiff(DateInterval.Day, CDate(ConvertIDtoDate(My.Settings.UserID.Substring(3))), Now, FirstDayOfWeek.Sunday))
 
       lblSentence1.Text = My.Application.Info.ProductName & " をダウンロードいただき誠にありがとうございます。"
       lblSentence2.Text = "当ソフトはフリーウェアです。無料ではございますが、継続してご使用いただくためにユーザー登録が必要となります。"
