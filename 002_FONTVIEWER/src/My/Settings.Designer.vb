@@ -118,7 +118,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("SOFTWARE_ID")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("40")>  _
         Public Property SoftwareID() As String
             Get
                 Return CType(Me("SoftwareID"),String)

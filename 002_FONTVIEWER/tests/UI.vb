@@ -1,0 +1,82 @@
+Imports System.IO
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the program's forms as a user would: answers the modal dialogs that the code under test
+''' opens, and gives each test a fresh application folder state.
+''' </summary>
+Module UI
+
+    Sub New()
+        ' Mono keeps user settings under XDG_DATA_HOME: each run starts as a new user, so no
+        ' value saved by an earlier run is read back.
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()))
+        ' Mono reads no App.config for the settings of a test host, and its Save turns a string
+        ' setting never read into "": reading those that App.config holds keeps their defaults.
+        Dim fromAppConfig As String = FONT_VIEWER.My.Settings.URL & FONT_VIEWER.My.Settings.SoftwareID
+    End Sub
+
+    Public ReadOnly Property FontListPath As String
+        Get
+            Return Path.Combine(Application.StartupPath, "FontList.dat")
+        End Get
+    End Property
+
+    ''' <summary>Settings as at the first start, with the given fonts hidden in FontList.dat.</summary>
+    Public Sub Fresh(Optional ByVal hidden As String = "")
+        File.WriteAllText(FontListPath, hidden)
+        FONT_VIEWER.My.Settings.UserID = ""
+        FONT_VIEWER.My.Settings.UserKey = ""
+        FONT_VIEWER.My.Settings.ExpandedID = ""
+        FONT_VIEWER.My.Settings.ExpandedKey = ""
+        FONT_VIEWER.My.Settings.ViewCount = 10
+        FONT_VIEWER.My.Settings.FontSize = 11
+        FONT_VIEWER.My.Settings.SplitterDistance = 260
+        FONT_VIEWER.My.Settings.TopMost = False
+    End Sub
+
+    ''' <summary>
+    ''' Runs act on the first open form that fits, from a timer, a tick after it is seen shown
+    ''' (Mono pumps events before a dialog's modal loop starts), so that a modal dialog opened by
+    ''' the code under test is answered while that code waits for it.
+    ''' </summary>
+    Public Sub Answer(ByVal fits As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        Dim t As New Timer With {.Interval = 50}
+        Dim seen As Form = Nothing
+        AddHandler t.Tick, Sub()
+                               If seen IsNot Nothing Then
+                                   t.Dispose()
+                                   act(seen)
+                                   Exit Sub
+                               End If
+                               For Each f As Form In Application.OpenForms
+                                   If f.Visible AndAlso fits(f) Then seen = f
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>Answers the next message box with the given caption.</summary>
+    Public Sub AnswerMessage(ByVal caption As String, ByVal result As DialogResult)
+        Answer(Function(f) f.Text = caption, Sub(f) f.DialogResult = result)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the main window as the program starts it: the licence dialog that opens is read by
+    ''' read, if given, and answered with OK and the key left empty.
+    ''' </summary>
+    Public Function StartMain(Optional ByVal read As Action(Of dlgLicenceKey) = Nothing) As frmMain
+        Answer(Function(f) TypeOf f Is dlgLicenceKey,
+               Sub(f)
+                   Dim dlg As dlgLicenceKey = DirectCast(f, dlgLicenceKey)
+                   If read IsNot Nothing Then read(dlg)
+                   dlg.btnOk.PerformClick()
+               End Sub)
+        Dim frm As New frmMain
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+End Module
