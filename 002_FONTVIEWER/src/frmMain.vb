@@ -143,7 +143,13 @@ Public Class frmMain
 
     Private Sub tsbtnSetup_Click(sender As Object, e As EventArgs) Handles tsbtnSetup.Click
         Dim dlgSetup As New dlgSetup
-        If dlgSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then AppInitialized()
+        If dlgSetup.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            AppInitialized()
+            ' The rebuilt rows follow each other's splitter again, as after Shown.
+            For Each ucv As ucView In ucvFont
+                ucv.ResizeFlag = True
+            Next
+        End If
         ' The print settings are reapplied even when the dialog is cancelled.
         SetpdDocument()
 
@@ -446,6 +452,8 @@ Public Class frmMain
         tsrtxtFontText.AutoSize = False
         tsrtxtFontText.Width = 200
         tsrtxtFontText.Height = 20
+        ' Mono lays a hosted control out at its preferred size, which MinimumSize raises to this one.
+        tsrtxtFontText.Control.MinimumSize = tsrtxtFontText.Size
         tsrtxtFontText.OnImeMode = Windows.Forms.ImeMode.On
         AddHandler tsrtxtFontText.TextChanged, AddressOf tsrtxtFontText_TextChanged
         AddHandler tsrtxtFontText.Enter, AddressOf tsrtxtFontText_Enter
@@ -455,6 +463,7 @@ Public Class frmMain
         tsudFontSize.NumericUpDown.Minimum = 8
         tsudFontSize.AutoSize = False
         tsudFontSize.Width = 40
+        tsudFontSize.Control.MinimumSize = tsudFontSize.Size
         tsudFontSize.OnTextAlign = HorizontalAlignment.Center
         AddHandler tsudFontSize.ValueChanged, AddressOf tsudFontSize_ValueChanged
         AddHandler tsudFontSize.Enter, AddressOf tsudFontSize_Enter
@@ -464,6 +473,9 @@ Public Class frmMain
         tsInfo.Items.Clear()
         Dim Tools() As ToolStripItem = New ToolStripItem() {tsrtxtFontText, tsudFontSize, tsSeparator1, tsbtnPage1, tsbtnPage2, tslblPage, tsbtnPage3, tsbtnPage4, tsSeparator2, tsbtnPrint, tsbtnSetup, tsbtnHelp}
         tsInfo.Items.AddRange(Tools)
+        ' Under Mono, Items.Clear() takes the hosted controls off the ToolStrip and AddRange does not put them back.
+        If tsrtxtFontText.Control.Parent Is Nothing Then tsInfo.Controls.Add(tsrtxtFontText.Control)
+        If tsudFontSize.Control.Parent Is Nothing Then tsInfo.Controls.Add(tsudFontSize.Control)
         ' Clearing the text first makes TextChanged fire even when the page string is unchanged,
         ' and the handler ignores the empty value.
         tslblPage.Text = ""

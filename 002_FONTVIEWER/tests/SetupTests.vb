@@ -1,3 +1,5 @@
+Imports System.IO
+
 Public Class SetupTests
 
     <Fact>
@@ -32,5 +34,105 @@ Public Class SetupTests
             Assert.False(dlg.btnUserEntry.Enabled)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub OkSavesViewAndHiddenFontsAndRebuildsTheMainWindowWithItsToolbar()
+        Dim hidden As String = LoneFont()
+        Fresh()
+        Using frm As frmMain = StartMain()
+            Answer(Function(f) TypeOf f Is dlgSetup,
+                   Sub(f)
+                       Dim dlg As dlgSetup = DirectCast(f, dlgSetup)
+                       dlg.udViewCount.Value = 20
+                       dlg.chkTopMost.Checked = True
+                       dlg.clbFont.SetItemChecked(dlg.clbFont.Items.IndexOf(hidden), False)
+                       dlg.btnOK.PerformClick()
+                   End Sub)
+            frm.tsbtnSetup.PerformClick()
+            Assert.Equal(20, FONT_VIEWER.My.Settings.ViewCount)
+            Assert.True(FONT_VIEWER.My.Settings.TopMost)
+            Assert.True(frm.TopMost)
+            Assert.Equal(hidden & vbCrLf, File.ReadAllText(FontListPath))
+            Assert.Equal(20, ucvFont.Count)
+            Assert.DoesNotContain(hidden, strFontName)
+            Assert.Equal(strFontName(1), ucvFont(1).txtFontName.Text)
+
+            Dim text As Control = DirectCast(frm.tsInfo.Items(0), ToolStripRichTextBox).Control
+            Dim size As Control = DirectCast(frm.tsInfo.Items(1), ToolStripNumericUpDown).Control
+            Assert.Same(frm.tsInfo, text.Parent)
+            Assert.Same(frm.tsInfo, size.Parent)
+            Assert.Equal(200, text.Width)
+            Assert.Equal(40, size.Width)
+
+            ucvFont(0).scView.SplitterDistance = 120
+            Assert.Equal(120, ucvFont(19).scView.SplitterDistance)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HideAllShowAllAndCancel()
+        Fresh()
+        Using frm As frmMain = StartMain()
+            Dim press = Sub(button As String, close As String)
+                            Answer(Function(f) TypeOf f Is dlgSetup,
+                                   Sub(f)
+                                       Dim dlg As dlgSetup = DirectCast(f, dlgSetup)
+                                       dlg.tcSetup.SelectedTab = dlg.tpFont
+                                       DirectCast(dlg.tpFont.Controls(button), Button).PerformClick()
+                                       DirectCast(dlg.Controls(close), Button).PerformClick()
+                                   End Sub)
+                            frm.tsbtnSetup.PerformClick()
+                        End Sub
+            press("btnFontAllNotCheck", "btnOK")
+            Assert.Null(strFontName(0))
+            Assert.Equal("1 / 1", frm.tslblPage.Text)
+            Assert.Equal("", ucvFont(0).txtFontName.Text)
+            Dim allHidden As String = File.ReadAllText(FontListPath)
+            Assert.Contains(GetRegularFont(GetAllFont())(0) & vbCrLf, allHidden)
+
+            FONT_VIEWER.My.Settings.ViewCount = 10
+            press("btnFontAllCheck", "btnCancel")
+            Assert.Equal(allHidden, File.ReadAllText(FontListPath))
+            Assert.Null(strFontName(0))
+
+            press("btnFontAllCheck", "btnOK")
+            Assert.Equal("", File.ReadAllText(FontListPath))
+            Assert.Equal(GetRegularFont(GetAllFont()), strFontName)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PageSetupSavesPaperOrientationAndMargins()
+        Fresh()
+        pdDocument.DefaultPageSettings.Landscape = True
+        pdDocument.DefaultPageSettings.Margins = New Printing.Margins(100, 100, 100, 100)
+        FONT_VIEWER.My.Settings.PrintLandscape = True
+        FONT_VIEWER.My.Settings.PrintLeftMargin = 40
+        Using dlg As New dlgSetup
+            dlg.Show()
+            dlg.tcSetup.SelectedTab = dlg.tpPrint
+            Answer(Function(f) f IsNot dlg AndAlso Find(Of RadioButton)(f, "Portrait") IsNot Nothing,
+                   Sub(f)
+                       Find(Of RadioButton)(f, "Portrait").Checked = True
+                       Find(Of Button)(f, "OK").PerformClick()
+                   End Sub)
+            dlg.btnSetupPrint.PerformClick()
+        End Using
+        Assert.False(FONT_VIEWER.My.Settings.PrintLandscape)
+        Assert.False(pdDocument.DefaultPageSettings.Landscape)
+        Assert.Equal(pdDocument.DefaultPageSettings.Margins.Left, FONT_VIEWER.My.Settings.PrintLeftMargin)
+        Assert.InRange(FONT_VIEWER.My.Settings.PrintLeftMargin, 98, 100)
+        Assert.Equal(CInt(pdDocument.DefaultPageSettings.PaperSize.Kind), FONT_VIEWER.My.Settings.PrintKind)
+    End Sub
+
+    ''' <summary>The control of Mono's page setup dialog that shows the given text.</summary>
+    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal text As String) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T AndAlso c.Text.Replace("&", "") = text Then Return DirectCast(c, T)
+            Dim inner As T = Find(Of T)(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
 
 End Class

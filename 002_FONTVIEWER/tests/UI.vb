@@ -26,6 +26,7 @@ Module UI
     ''' <summary>Settings as at the first start, with the given fonts hidden in FontList.dat.</summary>
     Public Sub Fresh(Optional ByVal hidden As String = "")
         File.WriteAllText(FontListPath, hidden)
+        intPage = 1
         FONT_VIEWER.My.Settings.UserID = ""
         FONT_VIEWER.My.Settings.UserKey = ""
         FONT_VIEWER.My.Settings.ExpandedID = ""
@@ -35,6 +36,12 @@ Module UI
         FONT_VIEWER.My.Settings.SplitterDistance = 260
         FONT_VIEWER.My.Settings.TopMost = False
     End Sub
+
+    ''' <summary>An installed font that no other font's name contains, so hiding it hides it alone.</summary>
+    Public Function LoneFont() As String
+        Dim fonts As String() = GetRegularFont(GetAllFont())
+        Return fonts.First(Function(n) fonts.Count(Function(m) m.Contains(n)) = 1)
+    End Function
 
     ''' <summary>
     ''' Runs act on the first open form that fits, from a timer, a tick after it is seen shown
