@@ -212,14 +212,17 @@ Public Class frmMain
 
         '用紙サイズ設定
         Dim PrintPaperKind As Integer = My.Settings.PrintKind
+        ' Mono gives most papers of a CUPS printer the kind Custom, so there Custom names no paper
+        ' and the paper in use is kept.
+        Dim OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
         Dim PageSize As Printing.PaperSize = Nothing
         For Each size As Printing.PaperSize In pdDocument.PrinterSettings.PaperSizes
-            If CInt(size.Kind) = PrintPaperKind Then
+            If CInt(size.Kind) = PrintPaperKind And Not (OnMono And size.Kind = Printing.PaperKind.Custom) Then
                 PageSize = size
                 Exit For
             End If
         Next
-        pdDocument.DefaultPageSettings.PaperSize = PageSize
+        If PageSize IsNot Nothing Or Not OnMono Then pdDocument.DefaultPageSettings.PaperSize = PageSize
 
         pdDocument.DefaultPageSettings.Landscape = My.Settings.PrintLandscape
 
@@ -401,6 +404,8 @@ Public Class frmMain
 
             PrintModule.PreviewFlag = False
             PrintModule.FontTextFontSize = 0 '文字列描画のフォントサイズをリセット
+            ' A chosen page range is printed from its first page.
+            If dlgPrint.PrinterSettings.PrintRange = Printing.PrintRange.SomePages Then PrintModule.CurrentPage = dlgPrint.PrinterSettings.FromPage
 
             pdDocument.Print()
 

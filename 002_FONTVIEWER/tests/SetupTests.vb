@@ -125,14 +125,4 @@ Public Class SetupTests
         Assert.Equal(CInt(pdDocument.DefaultPageSettings.PaperSize.Kind), FONT_VIEWER.My.Settings.PrintKind)
     End Sub
 
-    ''' <summary>The control of Mono's page setup dialog that shows the given text.</summary>
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal text As String) As T
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T AndAlso c.Text.Replace("&", "") = text Then Return DirectCast(c, T)
-            Dim inner As T = Find(Of T)(c, text)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
-
 End Class

@@ -27,6 +27,7 @@ Module UI
     Public Sub Fresh(Optional ByVal hidden As String = "")
         File.WriteAllText(FontListPath, hidden)
         intPage = 1
+        pdDocument = New Printing.PrintDocument()
         FONT_VIEWER.My.Settings.UserID = ""
         FONT_VIEWER.My.Settings.UserKey = ""
         FONT_VIEWER.My.Settings.ExpandedID = ""
@@ -35,6 +36,9 @@ Module UI
         FONT_VIEWER.My.Settings.FontSize = 11
         FONT_VIEWER.My.Settings.SplitterDistance = 260
         FONT_VIEWER.My.Settings.TopMost = False
+        FONT_VIEWER.My.Settings.PrintKind = 9
+        FONT_VIEWER.My.Settings.PrintLandscape = True
+        FONT_VIEWER.My.Settings.PrintLeftMargin = 40
     End Sub
 
     ''' <summary>An installed font that no other font's name contains, so hiding it hides it alone.</summary>
@@ -84,6 +88,16 @@ Module UI
         frm.Show()
         Application.DoEvents()
         Return frm
+    End Function
+
+    ''' <summary>The control of a Mono dialog that shows the given text.</summary>
+    Public Function Find(Of T As Control)(ByVal parent As Control, ByVal text As String) As T
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T AndAlso c.Text.Replace("&", "") = text Then Return DirectCast(c, T)
+            Dim inner As T = Find(Of T)(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
     End Function
 
 End Module
