@@ -48,21 +48,18 @@ Module UI
     End Function
 
     ''' <summary>
-    ''' Runs act on the first open form that fits, from a timer, a tick after it is seen shown
-    ''' (Mono pumps events before a dialog's modal loop starts), so that a modal dialog opened by
+    ''' Runs act on the first shown form that fits, from a timer, so that a modal dialog opened by
     ''' the code under test is answered while that code waits for it.
     ''' </summary>
     Public Sub Answer(ByVal fits As Func(Of Form, Boolean), ByVal act As Action(Of Form))
         Dim t As New Timer With {.Interval = 50}
-        Dim seen As Form = Nothing
         AddHandler t.Tick, Sub()
-                               If seen IsNot Nothing Then
-                                   t.Dispose()
-                                   act(seen)
-                                   Exit Sub
-                               End If
                                For Each f As Form In Application.OpenForms
-                                   If f.Visible AndAlso fits(f) Then seen = f
+                                   If f.Visible AndAlso fits(f) Then
+                                       t.Dispose()
+                                       act(f)
+                                       Exit For
+                                   End If
                                Next
                            End Sub
         t.Start()
