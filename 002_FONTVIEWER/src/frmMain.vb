@@ -544,8 +544,10 @@ Public Class frmMain
 #Region "Sub"
     Private Sub LoadHelp()
 
+        Dim HelpURL As String = "http://www.fonthelp.example/FV/Help/Help.html"
         Try
-            Process.Start("http://www.fonthelp.example/FV/Help/Help.html")
+            ' Mono's shell execute does not start xdg-open itself, so there it is started by name.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Process.Start("xdg-open", HelpURL) Else Process.Start(HelpURL)
         Catch win32ex As Win32Exception When win32ex.ErrorCode = &H80004005
             MessageBox.Show(win32ex.Message)
         Catch win32ex As Win32Exception

@@ -110,4 +110,30 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub HelpHandsTheHelpPageToTheBrowser()
+        Dim browser As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim opened As String = browser & ".url"
+        File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" > """ & opened & """" & vbLf)
+        Process.Start("chmod", "+x " & browser).WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", browser)
+        Fresh()
+        Using frm As frmMain = StartMain()
+            Dim shown As Boolean = False
+            Using t As Timer = Answer(Function(f) f IsNot frm, Sub(f)
+                                                                  shown = True
+                                                                  f.DialogResult = DialogResult.OK
+                                                              End Sub)
+                frm.tsbtnHelp.PerformClick()
+            End Using
+            Dim waited As Integer = 0
+            While Not File.Exists(opened) And waited < 100
+                Threading.Thread.Sleep(100)
+                waited += 1
+            End While
+            Assert.False(shown)
+            Assert.Equal("http://www.fonthelp.example/FV/Help/Help.html" & vbLf, File.ReadAllText(opened))
+        End Using
+    End Sub
+
 End Class

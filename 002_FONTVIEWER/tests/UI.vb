@@ -51,7 +51,7 @@ Module UI
     ''' Runs act on the first shown form that fits, from a timer, so that a modal dialog opened by
     ''' the code under test is answered while that code waits for it.
     ''' </summary>
-    Public Sub Answer(ByVal fits As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+    Public Function Answer(ByVal fits As Func(Of Form, Boolean), ByVal act As Action(Of Form)) As Timer
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
@@ -63,7 +63,8 @@ Module UI
                                Next
                            End Sub
         t.Start()
-    End Sub
+        Return t
+    End Function
 
     ''' <summary>Answers the next message box with the given caption.</summary>
     Public Sub AnswerMessage(ByVal caption As String, ByVal result As DialogResult)
