@@ -33,9 +33,8 @@ Module MainModule
         Dim intCount As Integer = 0
 
         For Each strText As String In strFont
-            ' This is a substring match over the whole file, so a name is dropped if it appears
-            ' anywhere in FontList.dat, even inside a longer name.
-            If FontListText.Contains(strText) = True Then Continue For
+            ' A name is dropped only when a whole line of FontList.dat holds it.
+            If Array.IndexOf(Split(FontListText, vbCrLf), strText) >= 0 Then Continue For
             ReDim Preserve strOKFont(intCount)
             strOKFont(intCount) = strText
             intCount += 1

@@ -457,10 +457,14 @@ Public Class frmMain
         tsrtxtFontText.AutoSize = False
         tsrtxtFontText.Width = 200
         tsrtxtFontText.Height = 20
-        ' Mono lays a hosted control out at its preferred size, which MinimumSize raises to this one.
+        ' Mono lays a hosted control out at its preferred size, which MinimumSize and MaximumSize
+        ' hold to this one, whatever the length of the text.
         tsrtxtFontText.Control.MinimumSize = tsrtxtFontText.Size
+        tsrtxtFontText.Control.MaximumSize = tsrtxtFontText.Size
         tsrtxtFontText.OnImeMode = Windows.Forms.ImeMode.On
+        RemoveHandler tsrtxtFontText.TextChanged, AddressOf tsrtxtFontText_TextChanged
         AddHandler tsrtxtFontText.TextChanged, AddressOf tsrtxtFontText_TextChanged
+        RemoveHandler tsrtxtFontText.Enter, AddressOf tsrtxtFontText_Enter
         AddHandler tsrtxtFontText.Enter, AddressOf tsrtxtFontText_Enter
 
         'フォントサイズ
@@ -470,7 +474,9 @@ Public Class frmMain
         tsudFontSize.Width = 40
         tsudFontSize.Control.MinimumSize = tsudFontSize.Size
         tsudFontSize.OnTextAlign = HorizontalAlignment.Center
+        RemoveHandler tsudFontSize.ValueChanged, AddressOf tsudFontSize_ValueChanged
         AddHandler tsudFontSize.ValueChanged, AddressOf tsudFontSize_ValueChanged
+        RemoveHandler tsudFontSize.Enter, AddressOf tsudFontSize_Enter
         AddHandler tsudFontSize.Enter, AddressOf tsudFontSize_Enter
         tsudFontSize.Value = CType(My.Settings.FontSize, Decimal)
 
@@ -481,6 +487,8 @@ Public Class frmMain
         ' Under Mono, Items.Clear() takes the hosted controls off the ToolStrip and AddRange does not put them back.
         If tsrtxtFontText.Control.Parent Is Nothing Then tsInfo.Controls.Add(tsrtxtFontText.Control)
         If tsudFontSize.Control.Parent Is Nothing Then tsInfo.Controls.Add(tsudFontSize.Control)
+        ' With more views per page or fewer fonts, a page past the last one becomes the last page.
+        intPage = Math.Min(intPage, (strFontName.Length - 1) \ My.Settings.ViewCount + 1)
         ' Clearing the text first makes TextChanged fire even when the page string is unchanged,
         ' and the handler ignores the empty value.
         tslblPage.Text = ""

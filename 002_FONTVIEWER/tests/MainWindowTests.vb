@@ -23,10 +23,11 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ListsTheVisibleFontsWithTheSampleTextInEachRow()
-        Dim hidden As String = LoneFont()
+        Dim hidden As String = NestedFonts()(0)
         Fresh(hidden & vbCrLf)
         Using frm As frmMain = StartMain()
             Assert.Equal(Installed().Where(Function(n) n <> hidden), strFontName)
+            Assert.Contains(NestedFonts()(1), strFontName)
             Assert.Equal(strFontName(0), ucvFont(0).txtFontName.Text)
             Assert.Equal(strFontName(9), ucvFont(9).txtFontName.Text)
             Assert.Equal("1 / " & ((strFontName.Length - 1) \ 10 + 1), frm.tslblPage.Text)
@@ -62,6 +63,19 @@ Public Class MainWindowTests
             frm.tsbtnPage1.PerformClick()
             Assert.Equal("1 / " & pages, frm.tslblPage.Text)
             Assert.Equal(strFontName(0), ucvFont(0).txtFontName.Text)
+
+            ' More views per page while on the last page: the page moves back to the new last page.
+            frm.tsbtnPage4.PerformClick()
+            Answer(Function(f) TypeOf f Is dlgSetup,
+                   Sub(f)
+                       DirectCast(f, dlgSetup).udViewCount.Value = 50
+                       DirectCast(f, dlgSetup).btnOK.PerformClick()
+                   End Sub)
+            frm.tsbtnSetup.PerformClick()
+            frm.tsbtnPage3.PerformClick()
+            Dim fewer As Integer = (strFontName.Length - 1) \ 50 + 1
+            Assert.Equal(fewer & " / " & fewer, frm.tslblPage.Text)
+            Assert.Equal(strFontName((fewer - 1) * 50), ucvFont(0).txtFontName.Text)
         End Using
     End Sub
 

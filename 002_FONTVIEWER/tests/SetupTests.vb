@@ -37,9 +37,12 @@ Public Class SetupTests
 
     <Fact>
     Public Sub OkSavesViewAndHiddenFontsAndRebuildsTheMainWindowWithItsToolbar()
-        Dim hidden As String = LoneFont()
+        Dim hidden As String = NestedFonts()(0)
+        Dim shorter As String = NestedFonts()(1)
         Fresh()
         Using frm As frmMain = StartMain()
+            ' A sample text wider than the box keeps the toolbar's layout.
+            frm.tsInfo.Items(0).Text = New String("W"c, 60)
             Answer(Function(f) TypeOf f Is dlgSetup,
                    Sub(f)
                        Dim dlg As dlgSetup = DirectCast(f, dlgSetup)
@@ -55,6 +58,12 @@ Public Class SetupTests
             Assert.Equal(hidden & vbCrLf, File.ReadAllText(FontListPath))
             Assert.Equal(20, ucvFont.Count)
             Assert.DoesNotContain(hidden, strFontName)
+            Assert.Contains(shorter, strFontName)
+            Using dlg As New dlgSetup
+                dlg.Show()
+                Assert.False(dlg.clbFont.GetItemChecked(dlg.clbFont.Items.IndexOf(hidden)))
+                Assert.True(dlg.clbFont.GetItemChecked(dlg.clbFont.Items.IndexOf(shorter)))
+            End Using
             Assert.Equal(strFontName(1), ucvFont(1).txtFontName.Text)
 
             Dim text As Control = DirectCast(frm.tsInfo.Items(0), ToolStripRichTextBox).Control
@@ -63,6 +72,11 @@ Public Class SetupTests
             Assert.Same(frm.tsInfo, size.Parent)
             Assert.Equal(200, text.Width)
             Assert.Equal(40, size.Width)
+            ' One text change redraws the rows once: the status text is set and cleared once.
+            Dim statusChanges As Integer = 0
+            AddHandler frm.tslblInfo.TextChanged, Sub() statusChanges += 1
+            text.Text = "Abc"
+            Assert.Equal(2, statusChanges)
 
             ucvFont(0).scView.SplitterDistance = 120
             Assert.Equal(120, ucvFont(19).scView.SplitterDistance)

@@ -41,10 +41,14 @@ Module UI
         FONT_VIEWER.My.Settings.PrintLeftMargin = 40
     End Sub
 
-    ''' <summary>An installed font that no other font's name contains, so hiding it hides it alone.</summary>
-    Public Function LoneFont() As String
+    ''' <summary>
+    ''' An installed font listed once whose name holds another installed font's name, as in
+    ''' "Nimbus Sans Narrow" and "Nimbus Sans", followed by that shorter name.
+    ''' </summary>
+    Public Function NestedFonts() As String()
         Dim fonts As String() = GetRegularFont(GetAllFont())
-        Return fonts.First(Function(n) fonts.Count(Function(m) m.Contains(n)) = 1)
+        Dim longer As String = fonts.First(Function(n) fonts.Count(Function(m) m = n) = 1 AndAlso fonts.Any(Function(m) m <> n AndAlso n.Contains(m)))
+        Return New String() {longer, fonts.First(Function(m) m <> longer AndAlso longer.Contains(m))}
     End Function
 
     ''' <summary>
