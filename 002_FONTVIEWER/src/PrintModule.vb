@@ -88,7 +88,10 @@ Module PrintModule
         ' the size would drop below zero.
         Do While Width < e.Graphics.MeasureString(pString, fntBuff).Width + (CellInnerMargin * 2)
             If fntBuff.Size - 0.1 < 0 Then Exit Do
-            fntBuff = New Font(fntBuff.Name, CType(fntBuff.Size - 0.1, Single))
+            Dim fntNext As New Font(fntBuff.Name, CType(fntBuff.Size - 0.1, Single))
+            ' Each smaller font made here frees the one before it; the caller's font stays.
+            If fntBuff IsNot strFont Then fntBuff.Dispose()
+            fntBuff = fntNext
         Loop
         Return fntBuff
     End Function

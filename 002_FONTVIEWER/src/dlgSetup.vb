@@ -108,7 +108,10 @@ Public Class dlgSetup
         PrintDialog.MinMargins = New Printing.Margins(0, 0, 0, 0)       '余白の最小を設定
         PrintDialog.ShowNetwork = True                                  'ネット(使用不可)
         ' On Cancel, neither the settings nor pdDocument are changed.
-        If PrintDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub   '印刷設定
+        If PrintDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then            '印刷設定
+            PrintDialog.Dispose()                                                       '破棄
+            Exit Sub
+        End If
         My.Settings.PrintKind = PrintDialog.PageSettings.PaperSize.Kind                 '用紙の種類
         My.Settings.PrintLandscape = PrintDialog.PageSettings.Landscape                 '印刷の向き
         ' Margins are in hundredths of an inch, so 100 is one inch.

@@ -498,6 +498,9 @@ Public Class frmMain
 
     Private Sub SetpnlView()
 
+        For Each ucv As ucView In ucvFont
+            ucv.Dispose()
+        Next
         ucvFont.Clear()
         pnlView.Controls.Clear()
 
