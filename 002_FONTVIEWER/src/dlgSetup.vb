@@ -201,7 +201,7 @@ Public Class dlgSetup
         ' starts checked and only names found here are unchecked.
         HideFont = System.IO.File.ReadAllText(Application.StartupPath & "\FontList.dat")
         For Cnt = 0 To clbFont.Items.Count - 1                          '項目数繰り返し
-            ' Each line of the file is compared whole, so a name inside a longer hidden name stays checked.
+            ' Whole lines are compared, so a name inside a longer hidden name stays checked.
             If Array.IndexOf(Split(HideFont, vbCrLf), clbFont.Items(Cnt).ToString) >= 0 Then '非表示ならば
                 clbFont.SetItemChecked(Cnt, False)                      '非表示
             End If

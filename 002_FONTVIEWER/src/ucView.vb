@@ -76,7 +76,7 @@ Public Class ucView
     Public Sub SettxtFontText(ByVal strFontText As String, ByVal intFontSize As Integer)
         Dim OldFont As System.Drawing.Font = txtFontText.Font
         txtFontText.Font = New System.Drawing.Font(txtFontName.Text, intFontSize)
-        ' The font set here before is freed; the one first inherited from the view is not its own.
+        ' The previous font is freed, except the one first inherited from the view.
         If OldFont IsNot Me.Font Then OldFont.Dispose()
         ' Row height follows the new font's text box height plus padding.
         Me.Height = txtFontText.Height + Me.Padding.Top + Me.Padding.Bottom
