@@ -26,11 +26,11 @@ Partial Class frmMain
         Me.pnlView = New System.Windows.Forms.Panel()
         Me.tsInfo = New System.Windows.Forms.ToolStrip()
         Me.tsSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.tsbtnPage1 = New System.Windows.Forms.ToolStripButton()
-        Me.tsbtnPage2 = New System.Windows.Forms.ToolStripButton()
+        Me.tsbtnTopPage = New System.Windows.Forms.ToolStripButton()
+        Me.tsbtnPrevPage = New System.Windows.Forms.ToolStripButton()
         Me.tslblPage = New System.Windows.Forms.ToolStripLabel()
-        Me.tsbtnPage3 = New System.Windows.Forms.ToolStripButton()
-        Me.tsbtnPage4 = New System.Windows.Forms.ToolStripButton()
+        Me.tsbtnNextPage = New System.Windows.Forms.ToolStripButton()
+        Me.tsbtnLastPage = New System.Windows.Forms.ToolStripButton()
         Me.tsSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.tsbtnPrint = New System.Windows.Forms.ToolStripButton()
         Me.tsbtnSetup = New System.Windows.Forms.ToolStripButton()
@@ -70,7 +70,7 @@ Partial Class frmMain
         'tsInfo
         '
         Me.tsInfo.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.tsInfo.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsSeparator1, Me.tsbtnPage1, Me.tsbtnPage2, Me.tslblPage, Me.tsbtnPage3, Me.tsbtnPage4, Me.tsSeparator2, Me.tsbtnPrint, Me.tsbtnSetup, Me.tsbtnHelp})
+        Me.tsInfo.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsSeparator1, Me.tsbtnTopPage, Me.tsbtnPrevPage, Me.tslblPage, Me.tsbtnNextPage, Me.tsbtnLastPage, Me.tsSeparator2, Me.tsbtnPrint, Me.tsbtnSetup, Me.tsbtnHelp})
         Me.tsInfo.Location = New System.Drawing.Point(0, 0)
         Me.tsInfo.Name = "tsInfo"
         Me.tsInfo.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
@@ -82,50 +82,50 @@ Partial Class frmMain
         Me.tsSeparator1.Name = "tsSeparator1"
         Me.tsSeparator1.Size = New System.Drawing.Size(6, 25)
         '
-        'tsbtnPage1
+        'tsbtnTopPage
         '
-        Me.tsbtnPage1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbtnPage1.Image = My.Resources.Resources.TopPage
-        Me.tsbtnPage1.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.tsbtnPage1.Name = "tsbtnPage1"
-        Me.tsbtnPage1.Size = New System.Drawing.Size(23, 22)
-        Me.tsbtnPage1.Text = "設定"
-        Me.tsbtnPage1.ToolTipText = "最初のページ"
+        Me.tsbtnTopPage.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbtnTopPage.Image = My.Resources.Resources.TopPage
+        Me.tsbtnTopPage.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbtnTopPage.Name = "tsbtnTopPage"
+        Me.tsbtnTopPage.Size = New System.Drawing.Size(23, 22)
+        Me.tsbtnTopPage.Text = "設定"
+        Me.tsbtnTopPage.ToolTipText = "最初のページ"
         '
-        'tsbtnPage2
+        'tsbtnPrevPage
         '
-        Me.tsbtnPage2.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbtnPage2.Image = My.Resources.Resources.PrevPage
-        Me.tsbtnPage2.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.tsbtnPage2.Name = "tsbtnPage2"
-        Me.tsbtnPage2.Size = New System.Drawing.Size(23, 22)
-        Me.tsbtnPage2.Text = "設定"
-        Me.tsbtnPage2.ToolTipText = "前のページ"
+        Me.tsbtnPrevPage.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbtnPrevPage.Image = My.Resources.Resources.PrevPage
+        Me.tsbtnPrevPage.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbtnPrevPage.Name = "tsbtnPrevPage"
+        Me.tsbtnPrevPage.Size = New System.Drawing.Size(23, 22)
+        Me.tsbtnPrevPage.Text = "設定"
+        Me.tsbtnPrevPage.ToolTipText = "前のページ"
         '
         'tslblPage
         '
         Me.tslblPage.Name = "tslblPage"
         Me.tslblPage.Size = New System.Drawing.Size(0, 22)
         '
-        'tsbtnPage3
+        'tsbtnNextPage
         '
-        Me.tsbtnPage3.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbtnPage3.Image = My.Resources.Resources.NextPage
-        Me.tsbtnPage3.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.tsbtnPage3.Name = "tsbtnPage3"
-        Me.tsbtnPage3.Size = New System.Drawing.Size(23, 22)
-        Me.tsbtnPage3.Text = "ToolStripButton1"
-        Me.tsbtnPage3.ToolTipText = "次のページ"
+        Me.tsbtnNextPage.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbtnNextPage.Image = My.Resources.Resources.NextPage
+        Me.tsbtnNextPage.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbtnNextPage.Name = "tsbtnNextPage"
+        Me.tsbtnNextPage.Size = New System.Drawing.Size(23, 22)
+        Me.tsbtnNextPage.Text = "ToolStripButton1"
+        Me.tsbtnNextPage.ToolTipText = "次のページ"
         '
-        'tsbtnPage4
+        'tsbtnLastPage
         '
-        Me.tsbtnPage4.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tsbtnPage4.Image = My.Resources.Resources.LastPage
-        Me.tsbtnPage4.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.tsbtnPage4.Name = "tsbtnPage4"
-        Me.tsbtnPage4.Size = New System.Drawing.Size(23, 22)
-        Me.tsbtnPage4.Text = "ToolStripButton1"
-        Me.tsbtnPage4.ToolTipText = "最後のページ"
+        Me.tsbtnLastPage.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.tsbtnLastPage.Image = My.Resources.Resources.LastPage
+        Me.tsbtnLastPage.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbtnLastPage.Name = "tsbtnLastPage"
+        Me.tsbtnLastPage.Size = New System.Drawing.Size(23, 22)
+        Me.tsbtnLastPage.Text = "ToolStripButton1"
+        Me.tsbtnLastPage.ToolTipText = "最後のページ"
         '
         'tsSeparator2
         '
@@ -184,10 +184,10 @@ Partial Class frmMain
     Friend WithEvents ssInfo As System.Windows.Forms.StatusStrip
     Friend WithEvents pnlView As System.Windows.Forms.Panel
     Friend WithEvents tsInfo As System.Windows.Forms.ToolStrip
-    Friend WithEvents tsbtnPage1 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents tsbtnPage2 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents tsbtnPage3 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents tsbtnPage4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnTopPage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnPrevPage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnNextPage As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnLastPage As System.Windows.Forms.ToolStripButton
     Friend WithEvents tsSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsbtnPrint As System.Windows.Forms.ToolStripButton

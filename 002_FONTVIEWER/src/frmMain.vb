@@ -6,7 +6,7 @@ Public Class frmMain
     Private tsudFontSize As New ToolStripNumericUpDown
 
 #Region "設定"
-    Private Sub frmForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'フォームサイズ
         Me.Width = My.Settings.FormWidth
         Me.Height = My.Settings.FormHeight
@@ -85,7 +85,7 @@ Public Class frmMain
     End Sub
 
     '最初のページ
-    Private Sub tsbtnPage1_Click(sender As Object, e As EventArgs) Handles tsbtnPage1.Click
+    Private Sub tsbtnTopPage_Click(sender As Object, e As EventArgs) Handles tsbtnTopPage.Click
         ' For 25 fonts and 10 per page this gives 24 \ 10 + 1 = 3, and an empty list still gives 1
         ' page.
         Dim MaxPage As Integer = (strFontName.Length - 1) \ My.Settings.ViewCount + 1
@@ -97,7 +97,7 @@ Public Class frmMain
     End Sub
 
     '前のページ
-    Private Sub tsbtnPage2_Click(sender As Object, e As EventArgs) Handles tsbtnPage2.Click
+    Private Sub tsbtnPrevPage_Click(sender As Object, e As EventArgs) Handles tsbtnPrevPage.Click
         Dim MaxPage As Integer = (strFontName.Length - 1) \ My.Settings.ViewCount + 1
         If intPage = 1 Then Exit Sub
         intPage -= 1
@@ -105,7 +105,7 @@ Public Class frmMain
     End Sub
 
     '次のページ
-    Private Sub tsbtnPage3_Click(sender As Object, e As EventArgs) Handles tsbtnPage3.Click
+    Private Sub tsbtnNextPage_Click(sender As Object, e As EventArgs) Handles tsbtnNextPage.Click
         Dim MaxPage As Integer = (strFontName.Length - 1) \ My.Settings.ViewCount + 1
         If intPage = MaxPage Then Exit Sub
         intPage += 1
@@ -113,10 +113,10 @@ Public Class frmMain
     End Sub
 
     '最後のページ
-    Private Sub tsbtnPage4_Click(sender As Object, e As EventArgs) Handles tsbtnPage4.Click
+    Private Sub tsbtnLastPage_Click(sender As Object, e As EventArgs) Handles tsbtnLastPage.Click
         Dim MaxPage As Integer = (strFontName.Length - 1) \ My.Settings.ViewCount + 1
         If intPage = MaxPage Then Exit Sub
-        intPage = (strFontName.Length - 1) \ My.Settings.ViewCount + 1
+        intPage = MaxPage
         tslblPage.Text = intPage.ToString & " / " & MaxPage.ToString
     End Sub
 
@@ -248,12 +248,10 @@ Public Class frmMain
         '改行数分のフォント名の高さを加算用変数
         Dim LineHeight As Single = 0
 
-        Dim strNullString As String = StrDup(10, " ")
-
         '印刷用フォントサイズの計算
         If PrintModule.FontTextFontSize = 0 Then
 
-            Using fntBase As New Font("Arial", 10)
+            Using fntBase As New Font(FontType, FontBaseSize)
                 '表示桁数
                 Dim i As Integer
                 Dim w As Single = 0
@@ -328,7 +326,7 @@ Public Class frmMain
 
         '印刷
         '印刷したフォント
-        Using fntName As New Font("Arial", PrintModule.FontNameFontSize) 'フォント名サンプル用フォント
+        Using fntName As New Font(FontType, PrintModule.FontNameFontSize) 'フォント名サンプル用フォント
             Dim i As Integer
             ' For page 2 with ViewCount 10 this covers indices 10 to 19, and the loop stops early
             ' at the end of the list.
@@ -482,7 +480,7 @@ Public Class frmMain
 
         '表示
         tsInfo.Items.Clear()
-        Dim Tools() As ToolStripItem = New ToolStripItem() {tsrtxtFontText, tsudFontSize, tsSeparator1, tsbtnPage1, tsbtnPage2, tslblPage, tsbtnPage3, tsbtnPage4, tsSeparator2, tsbtnPrint, tsbtnSetup, tsbtnHelp}
+        Dim Tools() As ToolStripItem = New ToolStripItem() {tsrtxtFontText, tsudFontSize, tsSeparator1, tsbtnTopPage, tsbtnPrevPage, tslblPage, tsbtnNextPage, tsbtnLastPage, tsSeparator2, tsbtnPrint, tsbtnSetup, tsbtnHelp}
         tsInfo.Items.AddRange(Tools)
         ' Under Mono, Items.Clear() takes the hosted controls off the ToolStrip and AddRange does not put them back.
         If tsrtxtFontText.Control.Parent Is Nothing Then tsInfo.Controls.Add(tsrtxtFontText.Control)

@@ -50,29 +50,29 @@ Public Class MainWindowTests
         Using frm As frmMain = StartMain()
             Dim pages As Integer = (strFontName.Length - 1) \ 10 + 1
             Assert.True(pages > 1)
-            frm.tsbtnPage2.PerformClick()
+            frm.tsbtnPrevPage.PerformClick()
             Assert.Equal("1 / " & pages, frm.tslblPage.Text)
-            frm.tsbtnPage3.PerformClick()
+            frm.tsbtnNextPage.PerformClick()
             Assert.Equal("2 / " & pages, frm.tslblPage.Text)
             Assert.Equal(strFontName(10), ucvFont(0).txtFontName.Text)
-            frm.tsbtnPage4.PerformClick()
-            frm.tsbtnPage3.PerformClick()
+            frm.tsbtnLastPage.PerformClick()
+            frm.tsbtnNextPage.PerformClick()
             Assert.Equal(pages & " / " & pages, frm.tslblPage.Text)
             Assert.Equal("", ucvFont(9).txtFontName.Text)
             Assert.False(ucvFont(9).btnView.Enabled)
-            frm.tsbtnPage1.PerformClick()
+            frm.tsbtnTopPage.PerformClick()
             Assert.Equal("1 / " & pages, frm.tslblPage.Text)
             Assert.Equal(strFontName(0), ucvFont(0).txtFontName.Text)
 
             ' More views per page while on the last page: the page moves back to the new last page.
-            frm.tsbtnPage4.PerformClick()
+            frm.tsbtnLastPage.PerformClick()
             Answer(Function(f) TypeOf f Is dlgSetup,
                    Sub(f)
                        DirectCast(f, dlgSetup).udViewCount.Value = 50
                        DirectCast(f, dlgSetup).btnOK.PerformClick()
                    End Sub)
             frm.tsbtnSetup.PerformClick()
-            frm.tsbtnPage3.PerformClick()
+            frm.tsbtnNextPage.PerformClick()
             Dim fewer As Integer = (strFontName.Length - 1) \ 50 + 1
             Assert.Equal(fewer & " / " & fewer, frm.tslblPage.Text)
             Assert.Equal(strFontName((fewer - 1) * 50), ucvFont(0).txtFontName.Text)
@@ -90,7 +90,7 @@ Public Class MainWindowTests
             Assert.Equal(fonts.Length, strFontName.Length)
             Assert.Equal("", File.ReadAllText(FontListPath))
 
-            frm.tsbtnPage4.PerformClick()
+            frm.tsbtnLastPage.PerformClick()
             Dim last As String = ucvFont(0).txtFontName.Text
             AnswerMessage("消去確認", DialogResult.OK)
             ucvFont(0).btnView.PerformClick()
