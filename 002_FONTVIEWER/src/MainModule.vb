@@ -10,13 +10,13 @@ Module MainModule
         Return ifc.Families
     End Function
 
-    Public Function GetRegularFont(ByVal ifc As FontFamily()) As String()
+    Public Function GetRegularFont(ByVal Families As FontFamily()) As String()
         ' With no family offering a regular style, the result is still a one-element array holding
         ' Nothing, not an empty array.
         Dim strRegFont(0) As String
         Dim intCount As Integer = 0
 
-        For Each ff As FontFamily In ifc
+        For Each ff As FontFamily In Families
             If ff.IsStyleAvailable(FontStyle.Regular) = False Then Continue For
             ReDim Preserve strRegFont(intCount)
             strRegFont(intCount) = ff.Name

@@ -50,47 +50,47 @@ Module PrintModule
         ' The Graphics object can't be used again until ReleaseHdc below, so every GetDeviceCaps
         ' call stays between the two.
         Dim Hdc As IntPtr = pe.Graphics.GetHdc
-        Dim physicalWidthValue As Integer
-        Dim physicalHeightValue As Integer
+        Dim printableHeightMm As Integer
+        Dim printableHeightPixels As Integer
         Dim physicalPaperWidth As Integer
         Dim physicalPaperHeight As Integer
 
-        Dim physicalHeightInInch As Integer = GetDeviceCaps(Hdc, HORZSIZE)
-        Dim physicalWidthInInch As Integer = GetDeviceCaps(Hdc, HORZRES)
-        physicalWidthValue = GetDeviceCaps(Hdc, VERTSIZE)
-        physicalHeightValue = GetDeviceCaps(Hdc, VERTRES)
+        Dim printableWidthMm As Integer = GetDeviceCaps(Hdc, HORZSIZE)
+        Dim printableWidthPixels As Integer = GetDeviceCaps(Hdc, HORZRES)
+        printableHeightMm = GetDeviceCaps(Hdc, VERTSIZE)
+        printableHeightPixels = GetDeviceCaps(Hdc, VERTRES)
         ' These are pixels per millimetre on each axis, so every value below ends up in
         ' millimetres. For example, 4800 pixels over 203 mm is 23.6 per mm, and a 100-pixel offset
         ' becomes 4 mm.
-        Dim mmToInchScaleX As Single = CType((physicalWidthInInch / physicalHeightInInch), Single)
-        Dim mmToInchScaleY As Single = CType((physicalHeightValue / physicalWidthValue), Single)
+        Dim pixelsPerMmX As Single = CType(printableWidthPixels / printableWidthMm, Single)
+        Dim pixelsPerMmY As Single = CType(printableHeightPixels / printableHeightMm, Single)
         ms.Left = GetDeviceCaps(Hdc, PHYSICALOFFSETX)
         ms.Top = GetDeviceCaps(Hdc, PHYSICALOFFSETY)
-        ms.Left = CType((ms.Left / mmToInchScaleX), Integer)
-        ms.Top = CType((ms.Top / mmToInchScaleY), Integer)
+        ms.Left = CType(ms.Left / pixelsPerMmX, Integer)
+        ms.Top = CType(ms.Top / pixelsPerMmY, Integer)
         physicalPaperWidth = GetDeviceCaps(Hdc, PHYSICALWIDTH)
         physicalPaperHeight = GetDeviceCaps(Hdc, PHYSICALHEIGHT)
-        ms.PaperWidth = CType((physicalPaperWidth / mmToInchScaleX), Integer)
-        ms.PaperHeight = CType((physicalPaperHeight / mmToInchScaleY), Integer)
+        ms.PaperWidth = CType(physicalPaperWidth / pixelsPerMmX, Integer)
+        ms.PaperHeight = CType(physicalPaperHeight / pixelsPerMmY, Integer)
         ' The right and bottom strips are the paper size less the offset and less the printable
         ' size.
-        ms.Right = ms.PaperWidth - ms.Left - physicalHeightInInch
-        ms.Bottom = ms.PaperHeight - ms.Top - physicalWidthValue
+        ms.Right = ms.PaperWidth - ms.Left - printableWidthMm
+        ms.Bottom = ms.PaperHeight - ms.Top - printableHeightMm
         pe.Graphics.ReleaseHdc(Hdc)
 
         GetPrtMargin = ms
 
     End Function
 
-    Public Function GetFont(ByVal e As PrintPageEventArgs, ByVal pString As String, ByVal strFont As Font, ByVal Width As Single) As Font
-        Dim fntBuff As Font = strFont
+    Public Function GetFont(ByVal e As PrintPageEventArgs, ByVal pString As String, ByVal fnt As Font, ByVal Width As Single) As Font
+        Dim fntBuff As Font = fnt
         ' Steps down by 0.1 point until the text plus CellInnerMargin on both sides fits Width, or
         ' the size would drop below zero.
         Do While Width < e.Graphics.MeasureString(pString, fntBuff).Width + (CellInnerMargin * 2)
             If fntBuff.Size - 0.1 < 0 Then Exit Do
             Dim fntNext As New Font(fntBuff.Name, CType(fntBuff.Size - 0.1, Single))
             ' Each smaller font made here frees the one before it; the caller's font stays.
-            If fntBuff IsNot strFont Then fntBuff.Dispose()
+            If fntBuff IsNot fnt Then fntBuff.Dispose()
             fntBuff = fntNext
         Loop
         Return fntBuff

@@ -24,10 +24,10 @@ Public Class ToolStripNumericUpDown
         Get
             Return Me.NumericUpDown.Value
         End Get
-        Set(ByVal Text As Decimal)
+        Set(ByVal value As Decimal)
             ' The control throws ArgumentOutOfRangeException when the value lies outside Minimum
             ' to Maximum, so set the range first.
-            Me.NumericUpDown.Value = Text
+            Me.NumericUpDown.Value = value
         End Set
     End Property
 

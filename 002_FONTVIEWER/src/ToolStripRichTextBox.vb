@@ -45,8 +45,6 @@ Public Class ToolStripRichTextBox
     Protected Overrides Sub OnSubscribeControlEvents( _
      ByVal control As Control)
         MyBase.OnSubscribeControlEvents(control)
-        Dim c As System.Windows.Forms.RichTextBox = _
-         DirectCast(control, System.Windows.Forms.RichTextBox)
         AddHandler RichTextBox.TextChanged, AddressOf _
          RichTextBox_OnTextChanged
         AddHandler RichTextBox.Enter, AddressOf RichTextBox_OnEnter
@@ -54,8 +52,6 @@ Public Class ToolStripRichTextBox
     Protected Overrides Sub OnUnsubscribeControlEvents( _
      ByVal control As Control)
         MyBase.OnUnsubscribeControlEvents(control)
-        Dim c As System.Windows.Forms.RichTextBox = _
-         DirectCast(control, System.Windows.Forms.RichTextBox)
         RemoveHandler RichTextBox.TextChanged, AddressOf _
          RichTextBox_OnTextChanged
         RemoveHandler RichTextBox.Enter, AddressOf RichTextBox_OnEnter

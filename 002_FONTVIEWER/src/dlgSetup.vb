@@ -92,38 +92,38 @@ Public Class dlgSetup
     '"印刷設定"ボタンが押された
     Private Sub btnSetupPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetupPrint.Click
 
-        Dim PrintDialog As PageSetupDialog                            'プリンタ設定
+        Dim dlgPageSetup As PageSetupDialog                           'プリンタ設定
 
         If CheckPrinter() = False Then Exit Sub                         'プリンタをチェック
-        PrintDialog = New PageSetupDialog                             '生成
-        PrintDialog.PrinterSettings = pdDocument.PrinterSettings        'プリンタの初期値を設定
-        PrintDialog.PageSettings = pdDocument.DefaultPageSettings       'ページの初期値を設定
-        PrintDialog.AllowMargins = True                                 '用紙余白
-        PrintDialog.AllowOrientation = True                             '印刷の向き(縦横)
-        PrintDialog.AllowPaper = True                                   '用紙サイズ
-        PrintDialog.AllowPrinter = True                                 'プリンタ選択
+        dlgPageSetup = New PageSetupDialog                            '生成
+        dlgPageSetup.PrinterSettings = pdDocument.PrinterSettings       'プリンタの初期値を設定
+        dlgPageSetup.PageSettings = pdDocument.DefaultPageSettings      'ページの初期値を設定
+        dlgPageSetup.AllowMargins = True                                '用紙余白
+        dlgPageSetup.AllowOrientation = True                            '印刷の向き(縦横)
+        dlgPageSetup.AllowPaper = True                                  '用紙サイズ
+        dlgPageSetup.AllowPrinter = True                                'プリンタ選択
         ' Margins are shown in millimetres when the current region is metric and in inches
         ' otherwise.
-        PrintDialog.EnableMetric = Globalization.RegionInfo.CurrentRegion.IsMetric
-        PrintDialog.MinMargins = New Printing.Margins(0, 0, 0, 0)       '余白の最小を設定
-        PrintDialog.ShowNetwork = True                                  'ネット(使用不可)
+        dlgPageSetup.EnableMetric = Globalization.RegionInfo.CurrentRegion.IsMetric
+        dlgPageSetup.MinMargins = New Printing.Margins(0, 0, 0, 0)      '余白の最小を設定
+        dlgPageSetup.ShowNetwork = True                                 'ネット(使用不可)
         ' On Cancel, neither the settings nor pdDocument are changed.
-        If PrintDialog.ShowDialog() = Windows.Forms.DialogResult.Cancel Then            '印刷設定
-            PrintDialog.Dispose()                                                       '破棄
+        If dlgPageSetup.ShowDialog() = Windows.Forms.DialogResult.Cancel Then           '印刷設定
+            dlgPageSetup.Dispose()                                                      '破棄
             Exit Sub
         End If
-        My.Settings.PrintKind = PrintDialog.PageSettings.PaperSize.Kind                 '用紙の種類
-        My.Settings.PrintLandscape = PrintDialog.PageSettings.Landscape                 '印刷の向き
+        My.Settings.PrintKind = dlgPageSetup.PageSettings.PaperSize.Kind                '用紙の種類
+        My.Settings.PrintLandscape = dlgPageSetup.PageSettings.Landscape                '印刷の向き
         ' Margins are in hundredths of an inch, so 100 is one inch.
-        My.Settings.PrintLeftMargin = PrintDialog.PageSettings.Margins.Left             '左マージン
-        My.Settings.PrintRightMargin = PrintDialog.PageSettings.Margins.Right           '右マージン
-        My.Settings.PrintTopMargin = PrintDialog.PageSettings.Margins.Top               '上マージン
-        My.Settings.PrintBottomMargin = PrintDialog.PageSettings.Margins.Bottom         '下マージン
+        My.Settings.PrintLeftMargin = dlgPageSetup.PageSettings.Margins.Left            '左マージン
+        My.Settings.PrintRightMargin = dlgPageSetup.PageSettings.Margins.Right          '右マージン
+        My.Settings.PrintTopMargin = dlgPageSetup.PageSettings.Margins.Top              '上マージン
+        My.Settings.PrintBottomMargin = dlgPageSetup.PageSettings.Margins.Bottom        '下マージン
         My.Settings.Save()                                                              '設定を保存
         ' pdDocument is updated as well, so the current session prints with the page just saved.
-        pdDocument.DefaultPageSettings = PrintDialog.PageSettings                       'ページ設定
-        pdDocument.PrinterSettings = PrintDialog.PrinterSettings                        'プリンタ設定
-        PrintDialog.Dispose()                                                           '破棄
+        pdDocument.DefaultPageSettings = dlgPageSetup.PageSettings                      'ページ設定
+        pdDocument.PrinterSettings = dlgPageSetup.PrinterSettings                       'プリンタ設定
+        dlgPageSetup.Dispose()                                                          '破棄
 
     End Sub
 

@@ -64,7 +64,7 @@ Public Class ucView
             If intPage > max Then
                 intPage = max
             End If
-            strText = intPage.ToString & " / " & ((strFontName.Length - 1) \ My.MySettings.Default.ViewCount + 1).ToString
+            strText = intPage.ToString & " / " & max.ToString
         End If
         ' Clearing first forces TextChanged even when the page text is unchanged.
         DirectCast(ParentForm, frmMain).tslblPage.Text = ""
