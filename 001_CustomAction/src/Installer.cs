@@ -1,10 +1,7 @@
 using System;
 using System.Collections;
-using System.Diagnostics;
 using System.IO;
 using System.Configuration.Install;
-using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 
 namespace CustomAction
 {
@@ -14,13 +11,6 @@ namespace CustomAction
     [System.ComponentModel.RunInstaller(true)]
     public class Installer : System.Configuration.Install.Installer
     {
-
-        [DebuggerNonUserCode]
-        public Installer()
-        {
-            __ENCList.Add(new WeakReference(this));
-        }
-
         public override void Uninstall(IDictionary savedState)
         {
             base.Uninstall(savedState);
@@ -34,13 +24,8 @@ namespace CustomAction
             }
             catch (Exception e)
             {
-                ProjectData.SetProjectError(e);
-                Exception err = e;
-                System.Windows.Forms.MessageBox.Show(err.Message);
-                ProjectData.ClearProjectError();
+                System.Windows.Forms.MessageBox.Show(e.Message);
             }
         }
-
-        private static ArrayList __ENCList = new ArrayList();
     }
 }
